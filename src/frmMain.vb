@@ -17,7 +17,11 @@ Public Class frmMain
         ' file. Until then the list stays cleared and disabled.
         If IO.File.Exists(txtAssemblyPath.Text) Then
             lstSystemTypes.Enabled = True
-            LoadSystemTypes()
+            Try
+                LoadSystemTypes()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
 
     End Sub
@@ -77,7 +81,7 @@ Public Class frmMain
             If radReflection.Checked Then
                 ' this example assumes that we saw the Type "MyExternalAssembly.AnyObject" in the list box
                 ' that we saw when we loaded the Assembly.
-                objInstance = _assembly.CreateInstance("MyExternalAssembly.AnyObject")
+                _assembly.CreateInstance("MyExternalAssembly.AnyObject")
 
                 ' A more Generic Way is to create an instance of the Type the user selects of the ListBox
                 objInstance = _assembly.CreateInstance(CStr(lstSystemTypes.SelectedItem))

@@ -11,9 +11,9 @@ Public Class FrmMainTests
         Return form
     End Function
 
-    ' Clicks the button and hands each modal window it opens, in turn, to the next handler. A
+    ' Runs the action and hands each modal window it opens, in turn, to the next handler. A
     ' Forms timer ticks inside the modal loop.
-    Private Shared Sub ClickWithModals(ByVal button As Button, ByVal ParamArray handlers As Action(Of Form)())
+    Private Shared Sub ActWithModals(ByVal act As Action, ByVal ParamArray handlers As Action(Of Form)())
         Dim handled As New List(Of Form)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
@@ -25,14 +25,14 @@ Public Class FrmMainTests
                 handlers(handled.Count - 1)(top)
             End Sub
         timer.Start()
-        button.PerformClick()
+        act()
         timer.Dispose()
     End Sub
 
-    ' The text of the message box that the click shows, or Nothing when none is shown.
-    Private Shared Function MessageOnClick(ByVal button As Button) As String
+    ' The text of the message box that the action shows, or Nothing when none is shown.
+    Private Shared Function MessageShownBy(ByVal act As Action) As String
         Dim message As String = Nothing
-        ClickWithModals(button, Sub(box)
+        ActWithModals(act, Sub(box)
                                     message = MessageOf(box)
                                     box.Close()
                                 End Sub)
@@ -42,6 +42,17 @@ Public Class FrmMainTests
     ' Mono's message box keeps its text in a private field.
     Private Shared Function MessageOf(ByVal box As Form) As String
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+    End Function
+
+    ' Saves an assembly whose one type derives from a type in an assembly that is never saved.
+    Private Shared Function BrokenAssemblyPath() As String
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim gone = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("Gone"), Emit.AssemblyBuilderAccess.Save, folder)
+        Dim goneType = gone.DefineDynamicModule("Gone", "Gone.dll").DefineType("GoneBase", TypeAttributes.Public).CreateType()
+        Dim broken = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("Broken"), Emit.AssemblyBuilderAccess.Save, folder)
+        broken.DefineDynamicModule("Broken", "Broken.dll").DefineType("Derived", TypeAttributes.Public, goneType).CreateType()
+        broken.Save("Broken.dll")
+        Return IO.Path.Combine(folder, "Broken.dll")
     End Function
 
     <Fact>
@@ -72,6 +83,12 @@ Public Class FrmMainTests
             Assert.Empty(form.lstSystemTypes.Items)
             Assert.False(form.lstSystemTypes.Enabled)
             Assert.False(form.btnCreateInstance.Enabled)
+
+            ' A file that is no assembly, and one whose type needs an assembly that is not there.
+            For Each path In {IO.Path.GetTempFileName(), BrokenAssemblyPath()}
+                Assert.NotEmpty(MessageShownBy(Sub() form.txtAssemblyPath.Text = path))
+                Assert.Empty(form.lstSystemTypes.Items)
+            Next
         End Using
     End Sub
 
@@ -79,7 +96,7 @@ Public Class FrmMainTests
     Public Sub BrowseTakesChosenFileOrSaysNoneWasChosen()
         Using form As New frmMain
             form.Show()
-            ClickWithModals(form.btnPickAssembly,
+            ActWithModals(AddressOf form.btnPickAssembly.PerformClick,
                 Sub(dialog)
                     dialog.ActiveControl.Text = SamplesPath
                     dialog.AcceptButton.PerformClick()
@@ -88,7 +105,7 @@ Public Class FrmMainTests
             Assert.Contains(GetType(SampleObject).FullName, form.lstSystemTypes.Items.Cast(Of String))
 
             Dim message As String = Nothing
-            ClickWithModals(form.btnPickAssembly,
+            ActWithModals(AddressOf form.btnPickAssembly.PerformClick,
                 Sub(dialog) dialog.Close(),
                 Sub(box)
                     message = MessageOf(box)
@@ -112,18 +129,18 @@ Public Class FrmMainTests
     Public Sub ReflectionRunsConstructorOrShowsItsError()
         Using form = LoadedForm()
             form.lstSystemTypes.SelectedItem = GetType(SampleObject).FullName
-            Assert.Null(MessageOnClick(form.btnCreateInstance))
+            Assert.Null(MessageShownBy(AddressOf form.btnCreateInstance.PerformClick))
             Dim made = form.PropertyGrid1.SelectedObject
             Assert.Equal(GetType(SampleObject).FullName, made.GetType().FullName)
             Assert.Equal(7, made.Count)
             Assert.Equal("made", made.Name)
 
             form.lstSystemTypes.SelectedItem = GetType(ThrowingObject).FullName
-            Assert.Equal("constructor refused", MessageOnClick(form.btnCreateInstance))
+            Assert.Equal("constructor refused", MessageShownBy(AddressOf form.btnCreateInstance.PerformClick))
             Assert.Null(form.PropertyGrid1.SelectedObject)
 
             form.lstSystemTypes.SelectedItem = GetType(NoDefaultConstructor).FullName
-            Assert.NotEmpty(MessageOnClick(form.btnCreateInstance))
+            Assert.NotEmpty(MessageShownBy(AddressOf form.btnCreateInstance.PerformClick))
             Assert.Null(form.PropertyGrid1.SelectedObject)
         End Using
     End Sub
