@@ -33,9 +33,9 @@ Public Class FrmMainTests
     Private Shared Function MessageShownBy(ByVal act As Action) As String
         Dim message As String = Nothing
         ActWithModals(act, Sub(box)
-                                    message = MessageOf(box)
-                                    box.Close()
-                                End Sub)
+                               message = MessageOf(box)
+                               box.Close()
+                           End Sub)
         Return message
     End Function
 
